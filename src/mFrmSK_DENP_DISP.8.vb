@@ -202,7 +202,7 @@ Partial Public Class mFrmSK_DENP_DISP
                 ' the query returns nothing, the loop never runs and the header fields keep what
                 ' they showed before.
                 If intCNT = 0 Then
-                    subUrtzm34_Display_Head(.Item)
+                    subUrtzm34_Display_Head(mdtbData.Rows(intCNT))
                 End If
 
                 'JAN
@@ -399,7 +399,7 @@ Partial Public Class mFrmSK_DENP_DISP
             With mdtbData.Rows(intCNT)
 
                 If intCNT = 0 Then
-                    sub売掛入金40_Display_Head(.Item)
+                    sub売掛入金40_Display_Head(mdtbData.Rows(intCNT))
                 End If
 
                 '仕入先

@@ -64,7 +64,7 @@ Partial Public Class mFrmSK_DENP_DISP
         ' Entries 7-13 go to the second header row in columns 0-6. For example, entry 9 goes to
         ' column 2 of row 1.
         For i = 7 To 13
-            mrsDENP.ColumnHeaders(i - 7, 1).Caption = strEL_38_12(i)
+            mrsDENP.ColumnHeaders(i - 7, 1).Caption = strEL_38_11(i)
         Next
 
 

@@ -318,7 +318,7 @@ Partial Public Class mFrmSK_DENP_DISP
                 ' fractional result to the nearest even number, so 2.5 becomes 2. DKIN must be
                 ' non-zero on these rows for the division to succeed.
                 If gintInKubn = 3 Or gintInKubn = 4 Then
-                    mrsDENP(intRow, "D5").Value = Format(Convert.ToInt32(CDec(.Item("DKEI")) / CDec(.Item("DKIN"))), "####,##0")
+                    mrsDENP(intRow, "D5").Value = Format(System.Convert.ToInt32(CDec(.Item("DKEI")) / CDec(.Item("DKIN"))), "####,##0")
                 Else
                     mrsDENP(intRow, "D5").Value = Format(CInt(.Item("KOSU")), "####,##0")
                 End If
