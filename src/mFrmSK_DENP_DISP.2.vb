@@ -41,6 +41,7 @@ Partial Public Class mFrmSK_DENP_DISP
                 ' attempted on a connection that never opened. Exit Sub stops the rest of the load
                 ' from running without a connection.
                 MsgBox("プログラム開始できませんでした。強制終了いたします。")
+                mbln強制終了 = True
                 Me.Close()
                 Exit Sub
             End If

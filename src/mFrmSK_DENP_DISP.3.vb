@@ -177,6 +177,9 @@ Partial Public Class mFrmSK_DENP_DISP
     Private Sub mfrm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Dim i As Integer
 
+        ' A load that closed the form (no settings or no database) leaves nothing to show.
+        If mbln強制終了 Then Exit Sub
+
         '-- コントロールの初期化 ------------------
         CntFP.mcntFP_Init()
 

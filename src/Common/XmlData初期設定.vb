@@ -3,6 +3,7 @@ Namespace clsCommDB
     ''' <summary>
     ''' 初期設定(INI\NNS_初期設定.XML)の内容。XmlSerializer で読み書きする。
     ''' Xml担当者 と Xml担当Level は画面が Format した文字列("00042" など)を書き戻すので String。
+    ''' 設定を読まずに呼び出し元の接続で動く時も画面が数値に変換できるよう、標準値は "0"。
     ''' LOG の場所は、設定を読まずに呼び出し元の接続で動く時もログが書けるよう標準値を持つ。
     ''' </summary>
     Public Class XmlData初期設定
@@ -11,7 +12,7 @@ Namespace clsCommDB
         Public Xml名称 As String = ""
         Public Xml端末 As Integer
         Public Xml端末名称 As String = ""
-        Public Xml担当者 As String = ""
+        Public Xml担当者 As String = "0"
         Public Xml複数起動 As Integer
         Public Xmlオラクル As String = ""
         Public XmlCSV_READ_PATH As String = ""
@@ -25,7 +26,7 @@ Namespace clsCommDB
         Public XmlLOG_PATH As String = "LOG"
         Public XmlLOG As String = "DENP_DISP.LOG"
         Public Xml端末Level As Integer
-        Public Xml担当Level As String = ""
+        Public Xml担当Level As String = "0"
         Public XmlメンテMode As Integer
         Public Xml実行チェック As Boolean
         Public XmlSuperPassWord As Integer
