@@ -452,6 +452,7 @@ Partial Public Class mFrmSK_DENP_DISP
                     .mstrTender = mstrTender              '見出し
                     .mdtbTender = mdtbtender              '表示するデータ
                     .ShowDialog()
+                    .Dispose()
                 End With
                 mfrmTender = Nothing
                 CntFP.cntsubFP_Focus(1)

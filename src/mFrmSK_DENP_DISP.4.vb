@@ -60,7 +60,7 @@ Partial Public Class mFrmSK_DENP_DISP
 
         ' The grouping keys must match the non-aggregated columns in the select list, or Oracle
         ' rejects the statement.
-        mstrSQL_Group = mstrSQL_Group & " GROUP BY A.S_DATE,A.TENPO,A.KUBN,A.SIIRE,A.DENP,A.MGYO "
+        mstrSQL_Group = " GROUP BY A.S_DATE,A.TENPO,A.KUBN,A.SIIRE,A.DENP,A.MGYO "
 
         ' Rows come back in line order. subHacyu33_Display writes them to sheet rows 0, 1, 2 … in
         ' that same order.
@@ -294,9 +294,14 @@ Partial Public Class mFrmSK_DENP_DISP
             mstrSQL_Where = mstrSQL_Where & "   AND 6        =  B.MAIN(+) "
             mstrSQL_Where = mstrSQL_Where & "   AND A.SIZENO =  B.SUB(+) "
         Else
-            ' Here the name comes from the product row of the slip's store, matched by JAN.
+            ' Here the name comes from the product row matched by JAN, under the slip's store or,
+            ' with the lock flag set, under store 0.
             mstrSQL_Where = mstrSQL_Where & "   AND A.KAISYA = I.KAISYA(+) "
-            mstrSQL_Where = mstrSQL_Where & "   AND A.TENPO = I.TENPO(+) "
+            If gintSyohnTenpoLock = 0 Then
+                mstrSQL_Where = mstrSQL_Where & "   AND A.TENPO = I.TENPO(+) "
+            Else
+                mstrSQL_Where = mstrSQL_Where & "   AND 0       = I.TENPO(+) "
+            End If
             mstrSQL_Where = mstrSQL_Where & "   AND A.JAN  = I.CD(+) "
         End If
         If gintColorNameType = 0 Then
@@ -307,7 +312,11 @@ Partial Public Class mFrmSK_DENP_DISP
 
         Else
             mstrSQL_Where = mstrSQL_Where & "   AND A.KAISYA = H.KAISYA(+) "
-            mstrSQL_Where = mstrSQL_Where & "   AND A.TENPO = H.TENPO(+) "
+            If gintSyohnTenpoLock = 0 Then
+                mstrSQL_Where = mstrSQL_Where & "   AND A.TENPO = H.TENPO(+) "
+            Else
+                mstrSQL_Where = mstrSQL_Where & "   AND 0       = H.TENPO(+) "
+            End If
             mstrSQL_Where = mstrSQL_Where & "   AND A.JAN  = H.CD(+) "
         End If
 
@@ -415,7 +424,11 @@ Partial Public Class mFrmSK_DENP_DISP
             mstrSQL_Where = mstrSQL_Where & "   AND A.SIZENO = F.SUB(+) "
         Else
             mstrSQL_Where = mstrSQL_Where & "   AND A.KAISYA = I.KAISYA(+) "
-            mstrSQL_Where = mstrSQL_Where & "   AND A.TENPO = I.TENPO(+) "
+            If gintSyohnTenpoLock = 0 Then
+                mstrSQL_Where = mstrSQL_Where & "   AND A.TENPO = I.TENPO(+) "
+            Else
+                mstrSQL_Where = mstrSQL_Where & "   AND 0       = I.TENPO(+) "
+            End If
             mstrSQL_Where = mstrSQL_Where & "   AND A.JAN  = I.CD(+) "
         End If
 
@@ -425,7 +438,11 @@ Partial Public Class mFrmSK_DENP_DISP
             mstrSQL_Where = mstrSQL_Where & "   AND A.COLONO = G.SUB(+) "
         Else
             mstrSQL_Where = mstrSQL_Where & "   AND A.KAISYA = H.KAISYA(+) "
-            mstrSQL_Where = mstrSQL_Where & "   AND A.TENPO = H.TENPO(+) "
+            If gintSyohnTenpoLock = 0 Then
+                mstrSQL_Where = mstrSQL_Where & "   AND A.TENPO = H.TENPO(+) "
+            Else
+                mstrSQL_Where = mstrSQL_Where & "   AND 0       = H.TENPO(+) "
+            End If
             mstrSQL_Where = mstrSQL_Where & "   AND A.JAN  = H.CD(+) "
 
         End If

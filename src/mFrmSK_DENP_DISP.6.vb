@@ -36,11 +36,11 @@ Partial Public Class mFrmSK_DENP_DISP
                 ' is dropped. The label arrays then keep their earlier contents and the file is
                 ' left unchanged.
                 Try
-                    Dim objStreamReader As New System.IO.StreamReader(
+                    Using objStreamReader As New System.IO.StreamReader(
                     strXml_File, Shift_JIS)
-                    Xml設定 = CType(serializer.Deserialize(
-                    objStreamReader), XmlData)
-                    objStreamReader.Close()
+                        Xml設定 = CType(serializer.Deserialize(
+                        objStreamReader), XmlData)
+                    End Using
 
                     subXml_To_Array()
                 Catch ex As Exception
@@ -534,8 +534,10 @@ Partial Public Class mFrmSK_DENP_DISP
         mstrSQL_Where += "   AND A.SEQ    = " & gintInSEQ
 
 
-        ' mstrSQL_Group and mstrSQL_Order are not set here, so whatever they last held is
-        ' appended. Nothing adds no text.
+        ' The header query has no grouping or order, so whatever an earlier detail query left in
+        ' these two is cleared first.
+        mstrSQL_Group = ""
+        mstrSQL_Order = ""
         mstrSQL = mstrSQL_Item & mstrSQL_From & mstrSQL_Where & mstrSQL_Group & mstrSQL_Order
 
     End Sub

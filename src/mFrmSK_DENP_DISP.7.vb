@@ -61,7 +61,7 @@ Partial Public Class mFrmSK_DENP_DISP
         ' The WHERE clause already fixes S_DATE, TENPO, KUBN, SIIRE and SEQ, so this grouping
         ' gives one row for each DENP and MGYO pair. Quantities and amounts are summed, and the
         ' other columns take their MAX.
-        mstrSQL_Group += " GROUP BY A.S_DATE,A.TENPO,A.KUBN,A.SIIRE,A.DENP,A.SEQ,A.MGYO "
+        mstrSQL_Group = " GROUP BY A.S_DATE,A.TENPO,A.KUBN,A.SIIRE,A.DENP,A.SEQ,A.MGYO "
 
         mstrSQL_Order = " ORDER BY A.MGYO "
 
@@ -329,7 +329,11 @@ Partial Public Class mFrmSK_DENP_DISP
             mstrSQL_Where += "   AND A.COLONO =  B.SUB(+) "
         Else
             mstrSQL_Where += "   AND A.KAISYA = H.KAISYA(+) "
-            mstrSQL_Where += "   AND A.TENPO = H.TENPO(+) "
+            If gintSyohnTenpoLock = 0 Then
+                mstrSQL_Where += "   AND A.TENPO = H.TENPO(+) "
+            Else
+                mstrSQL_Where += "   AND 0       = H.TENPO(+) "
+            End If
             mstrSQL_Where += "   AND A.JAN  = H.CD(+) "
         End If
         '2016/01/13 END----------------------------------------------------------------------------------------
@@ -341,7 +345,11 @@ Partial Public Class mFrmSK_DENP_DISP
             mstrSQL_Where += "   AND A.SIZENO =  C.SUB(+) "
         Else
             mstrSQL_Where += "   AND A.KAISYA = I.KAISYA(+) "
-            mstrSQL_Where += "   AND A.TENPO = I.TENPO(+) "
+            If gintSyohnTenpoLock = 0 Then
+                mstrSQL_Where += "   AND A.TENPO = I.TENPO(+) "
+            Else
+                mstrSQL_Where += "   AND 0       = I.TENPO(+) "
+            End If
             mstrSQL_Where += "   AND A.JAN  = I.CD(+) "
         End If
         '2016/01/13 END----------------------------------------------------------------------------------------
@@ -470,7 +478,11 @@ Partial Public Class mFrmSK_DENP_DISP
             mstrSQL_Where += "   AND A.SIZENO = F.SUB(+) "
         Else
             mstrSQL_Where += "   AND A.KAISYA = I.KAISYA(+) "
-            mstrSQL_Where += "   AND A.TENPO = I.TENPO(+) "
+            If gintSyohnTenpoLock = 0 Then
+                mstrSQL_Where += "   AND A.TENPO = I.TENPO(+) "
+            Else
+                mstrSQL_Where += "   AND 0       = I.TENPO(+) "
+            End If
             mstrSQL_Where += "   AND A.JAN  = I.CD(+) "
         End If
         '2016/01/13 END----------------------------------------------------------------------------------------
@@ -483,7 +495,11 @@ Partial Public Class mFrmSK_DENP_DISP
             mstrSQL_Where += "   AND A.COLONO = G.SUB(+) "
         Else
             mstrSQL_Where += "   AND A.KAISYA = H.KAISYA(+) "
-            mstrSQL_Where += "   AND A.TENPO = H.TENPO(+) "
+            If gintSyohnTenpoLock = 0 Then
+                mstrSQL_Where += "   AND A.TENPO = H.TENPO(+) "
+            Else
+                mstrSQL_Where += "   AND 0       = H.TENPO(+) "
+            End If
             mstrSQL_Where += "   AND A.JAN  = H.CD(+) "
         End If
         '2016/01/13 END----------------------------------------------------------------------------------------

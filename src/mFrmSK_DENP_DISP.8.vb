@@ -106,7 +106,11 @@ Partial Public Class mFrmSK_DENP_DISP
             mstrSQL_Where = mstrSQL_Where & "   AND A.SIZENO = F.SUB(+) "
         Else
             mstrSQL_Where = mstrSQL_Where & "   AND A.KAISYA = I.KAISYA(+) "
-            mstrSQL_Where = mstrSQL_Where & "   AND A.TENPO = I.TENPO(+) "
+            If gintSyohnTenpoLock = 0 Then
+                mstrSQL_Where = mstrSQL_Where & "   AND A.TENPO = I.TENPO(+) "
+            Else
+                mstrSQL_Where = mstrSQL_Where & "   AND 0       = I.TENPO(+) "
+            End If
             mstrSQL_Where = mstrSQL_Where & "   AND A.JAN  = I.CD(+) "
         End If
         If gintColorNameType = 0 Then
@@ -115,7 +119,11 @@ Partial Public Class mFrmSK_DENP_DISP
             mstrSQL_Where = mstrSQL_Where & "   AND A.COLONO = G.SUB(+) "
         Else
             mstrSQL_Where = mstrSQL_Where & "   AND A.KAISYA = K.KAISYA(+) "
-            mstrSQL_Where = mstrSQL_Where & "   AND A.TENPO = K.TENPO(+) "
+            If gintSyohnTenpoLock = 0 Then
+                mstrSQL_Where = mstrSQL_Where & "   AND A.TENPO = K.TENPO(+) "
+            Else
+                mstrSQL_Where = mstrSQL_Where & "   AND 0       = K.TENPO(+) "
+            End If
             mstrSQL_Where = mstrSQL_Where & "   AND A.JAN  = K.CD(+) "
         End If
         mstrSQL_Where = mstrSQL_Where & "   AND A.KAISYA = H.KAISYA(+) "

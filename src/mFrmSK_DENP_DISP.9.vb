@@ -507,6 +507,7 @@ Partial Public Class mFrmSK_DENP_DISP
             End If
 
             .ShowDialog()
+            .Dispose()
 
 
         End With
@@ -615,6 +616,7 @@ Partial Public Class mFrmSK_DENP_DISP
                 .ShowDialog()
 
             End If
+            .Dispose()
         End With
         frm発注 = Nothing
 
@@ -639,6 +641,7 @@ Partial Public Class mFrmSK_DENP_DISP
                 .ShowDialog()
 
             End If
+            .Dispose()
         End With
 
     End Sub

@@ -246,9 +246,13 @@ Partial Public Class mFrmSK_DENP_DISP
             mstrSQL_Where += "   AND 6        = F.MAIN(+) "
             mstrSQL_Where += "   AND A.SIZENO = F.SUB(+) "
         Else
-            ' These SYOHN joins use the slip's store whatever gintSyohnTenpoLock is set to.
+            ' These SYOHN joins follow gintSyohnTenpoLock like the product name join above.
             mstrSQL_Where += "   AND A.KAISYA = I.KAISYA(+) "
-            mstrSQL_Where += "   AND A.TENPO = I.TENPO(+) "
+            If gintSyohnTenpoLock = 0 Then
+                mstrSQL_Where += "   AND A.TENPO = I.TENPO(+) "
+            Else
+                mstrSQL_Where += "   AND 0       = I.TENPO(+) "
+            End If
             mstrSQL_Where += "   AND A.JAN  = I.CD(+) "
         End If
 
@@ -258,7 +262,11 @@ Partial Public Class mFrmSK_DENP_DISP
             mstrSQL_Where += "   AND A.COLONO = G.SUB(+) "
         Else
             mstrSQL_Where += "   AND A.KAISYA = H.KAISYA(+) "
-            mstrSQL_Where += "   AND A.TENPO = H.TENPO(+) "
+            If gintSyohnTenpoLock = 0 Then
+                mstrSQL_Where += "   AND A.TENPO = H.TENPO(+) "
+            Else
+                mstrSQL_Where += "   AND 0       = H.TENPO(+) "
+            End If
             mstrSQL_Where += "   AND A.JAN  = H.CD(+) "
         End If
 
@@ -315,9 +323,9 @@ Partial Public Class mFrmSK_DENP_DISP
                 mrsDENP(intRow, "U5").Value = CStr(.Item("KISETUNM"))
                 ' For kinds 3 and 4 the quantity is worked out from the totals rather than read
                 ' from KOSU. For example, DKEI 3000 / DKIN 500 = 6. Convert.ToInt32 rounds a
-                ' fractional result to the nearest even number, so 2.5 becomes 2. DKIN must be
-                ' non-zero on these rows for the division to succeed.
-                If gintInKubn = 3 Or gintInKubn = 4 Then
+                ' fractional result to the nearest even number, so 2.5 becomes 2. A line with DKIN 0
+                ' shows its KOSU.
+                If (gintInKubn = 3 Or gintInKubn = 4) AndAlso CDec(.Item("DKIN")) <> 0 Then
                     mrsDENP(intRow, "D5").Value = Format(System.Convert.ToInt32(CDec(.Item("DKEI")) / CDec(.Item("DKIN"))), "####,##0")
                 Else
                     mrsDENP(intRow, "D5").Value = Format(CInt(.Item("KOSU")), "####,##0")
