@@ -107,8 +107,8 @@ Partial Public Class mFrmSK_DENP_DISP
 
         '(1)タイトルと伝票項目データ取得
         aryWK = Microsoft.VisualBasic.Split(Xml設定.Xmlタイトル, ",")
-        ' C_検索 = 11 reads 12 titles, one more than the 11 used for the other header labels.
-        For ix = 0 To C_検索
+        ' 12 titles are read, one more than the 11 used for the other header labels.
+        For ix = 0 To 11
             strタイトル(ix) = aryWK(ix).Trim()
         Next
 

@@ -415,7 +415,7 @@ Partial Class mFrmSK_DENP_DISP
         Me.lblBiko.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.lblBiko.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblBiko.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.lblBiko.Location = New System.Drawing.Point(C_選択, 100)
+        Me.lblBiko.Location = New System.Drawing.Point(12, 100)
         Me.lblBiko.Name = "lblBiko"
         Me.lblBiko.Size = New System.Drawing.Size(84, 20)
         Me.lblBiko.TabIndex = 77
@@ -455,7 +455,7 @@ Partial Class mFrmSK_DENP_DISP
         Me.lblKubn.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.lblKubn.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblKubn.ImageAlign = System.Drawing.ContentAlignment.BottomRight
-        Me.lblKubn.Location = New System.Drawing.Point(C_選択, 7)
+        Me.lblKubn.Location = New System.Drawing.Point(12, 7)
         Me.lblKubn.Name = "lblKubn"
         Me.lblKubn.Size = New System.Drawing.Size(84, 20)
         Me.lblKubn.TabIndex = 70
@@ -499,7 +499,7 @@ Partial Class mFrmSK_DENP_DISP
         Me.txtTANTO.Nnsﾏｲﾅｽ = False
         Me.txtTANTO.ReadOnly = True
         Me.txtTANTO.Size = New System.Drawing.Size(100, 20)
-        Me.txtTANTO.TabIndex = C_選択
+        Me.txtTANTO.TabIndex = 12
         Me.txtTANTO.Tag = "5"
         Me.txtTANTO.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -508,7 +508,7 @@ Partial Class mFrmSK_DENP_DISP
         Me.lblTanto.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.lblTanto.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblTanto.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.lblTanto.Location = New System.Drawing.Point(C_選択, 73)
+        Me.lblTanto.Location = New System.Drawing.Point(12, 73)
         Me.lblTanto.Name = "lblTanto"
         Me.lblTanto.Size = New System.Drawing.Size(84, 20)
         Me.lblTanto.TabIndex = 65
@@ -560,7 +560,7 @@ Partial Class mFrmSK_DENP_DISP
         Me.lblCond1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.lblCond1.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblCond1.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.lblCond1.Location = New System.Drawing.Point(C_選択, 52)
+        Me.lblCond1.Location = New System.Drawing.Point(12, 52)
         Me.lblCond1.Name = "lblCond1"
         Me.lblCond1.Size = New System.Drawing.Size(84, 20)
         Me.lblCond1.TabIndex = 57
@@ -613,7 +613,7 @@ Partial Class mFrmSK_DENP_DISP
         Me.lblTenpo.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.lblTenpo.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblTenpo.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.lblTenpo.Location = New System.Drawing.Point(C_選択, 31)
+        Me.lblTenpo.Location = New System.Drawing.Point(12, 31)
         Me.lblTenpo.Name = "lblTenpo"
         Me.lblTenpo.Size = New System.Drawing.Size(84, 20)
         Me.lblTenpo.TabIndex = 53
@@ -629,7 +629,7 @@ Partial Class mFrmSK_DENP_DISP
         '
         'mrsDENP
         '
-        Me.mrsDENP.ActiveBorder = New GrapeCity.Win.ElTabelle.BorderLine(System.Drawing.Color.Black, CType(C_選択, GrapeCity.Win.ElTabelle.BorderLineStyle))
+        Me.mrsDENP.ActiveBorder = New GrapeCity.Win.ElTabelle.BorderLine(System.Drawing.Color.Black, CType(12, GrapeCity.Win.ElTabelle.BorderLineStyle))
         Me.mrsDENP.AlternateMRowColor = True
         Me.mrsDENP.Data = CType(resources.GetObject("mrsDENP.Data"), GrapeCity.Win.ElTabelle.TemplateData)
         Me.mrsDENP.Location = New System.Drawing.Point(4, 180)

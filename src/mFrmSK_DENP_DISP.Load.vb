@@ -182,8 +182,8 @@ Partial Public Class mFrmSK_DENP_DISP
         mudtlblArray(8) = lblCond4
         mudtlblArray(9) = lblBiko2
         mudtlblArray(10) = lblSDate
-        mudtlblArray(C_検索) = lblDDate
-        mudtlblArray(C_選択) = lblDenp
+        mudtlblArray(11) = lblDDate
+        mudtlblArray(12) = lblDenp
         mudtlblArray(13) = lblCond5
         mudtlblArray(14) = lblCond6
         mudtlblArray(15) = lblCond7
@@ -197,8 +197,8 @@ Partial Public Class mFrmSK_DENP_DISP
         mudttxtArray(8) = txtCond4
         mudttxtArray(9) = txtBiko2
         mudttxtArray(10) = txtSDate
-        mudttxtArray(C_検索) = txtDDate
-        mudttxtArray(C_選択) = txtDenp
+        mudttxtArray(11) = txtDDate
+        mudttxtArray(12) = txtDenp
         mudttxtArray(13) = txtCond5
         mudttxtArray(14) = txtCond6
         mudttxtArray(15) = txtCond7
