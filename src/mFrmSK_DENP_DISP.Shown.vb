@@ -154,7 +154,7 @@ Partial Public Class mFrmSK_DENP_DISP
     ''' <summary>
     ''' Panel index 11 is F11, labelled 取引 in mfrm_Shown. Index 12 is F12, labelled 選択.
     ''' </summary>
-    Private Const C_検索 As Integer = 11
+    Private Const C_取引 As Integer = 11
     Private Const C_選択 As Integer = 12
     ''' <summary>
     ''' 25 entries (0 to 24). The loops use only 1 to 24.
@@ -187,55 +187,55 @@ Partial Public Class mFrmSK_DENP_DISP
         CntFP.mcntFPintF_FUNC(0) = True
         ' Only F1 (戻る) starts enabled. The other keys are labelled but disabled until the snapshot
         ' enables them.
-        CntFP.mcntFPintF_FUNC(1) = True
-        CntFP.mcntFPstrL_NAME(1) = "F1"
-        CntFP.mcntFPstrB_NAME(1) = "戻る"
-        CntFP.mcntFPcolBColor(1) = System.Drawing.Color.LightCoral
-        CntFP.mcntFPcolFColor(1) = System.Drawing.Color.Black
+        CntFP.mcntFPintF_FUNC(C_終了) = True
+        CntFP.mcntFPstrL_NAME(C_終了) = "F1"
+        CntFP.mcntFPstrB_NAME(C_終了) = "戻る"
+        CntFP.mcntFPcolBColor(C_終了) = System.Drawing.Color.LightCoral
+        CntFP.mcntFPcolFColor(C_終了) = System.Drawing.Color.Black
 
 
         '-- F3表示 & Disable ----------------------
-        CntFP.mcntFPintF_FUNC(3) = False
-        CntFP.mcntFPstrL_NAME(3) = "F3"
-        CntFP.mcntFPstrB_NAME(3) = "中止"
-        CntFP.mcntFPcolBColor(3) = System.Drawing.Color.LightPink
-        CntFP.mcntFPcolFColor(3) = System.Drawing.Color.Red
+        CntFP.mcntFPintF_FUNC(C_中止) = False
+        CntFP.mcntFPstrL_NAME(C_中止) = "F3"
+        CntFP.mcntFPstrB_NAME(C_中止) = "中止"
+        CntFP.mcntFPcolBColor(C_中止) = System.Drawing.Color.LightPink
+        CntFP.mcntFPcolFColor(C_中止) = System.Drawing.Color.Red
 
         '-- F5表示 & Disable -----------------------
-        CntFP.mcntFPintF_FUNC(5) = False
-        CntFP.mcntFPstrL_NAME(5) = "F5"
-        CntFP.mcntFPstrB_NAME(5) = "表示"
-        CntFP.mcntFPcolBColor(5) = System.Drawing.Color.LightGray
-        CntFP.mcntFPcolFColor(5) = System.Drawing.Color.Black
+        CntFP.mcntFPintF_FUNC(C_表示) = False
+        CntFP.mcntFPstrL_NAME(C_表示) = "F5"
+        CntFP.mcntFPstrB_NAME(C_表示) = "表示"
+        CntFP.mcntFPcolBColor(C_表示) = System.Drawing.Color.LightGray
+        CntFP.mcntFPcolFColor(C_表示) = System.Drawing.Color.Black
 
         '-- F6表示 & Disable -----------------------
-        CntFP.mcntFPintF_FUNC(6) = False
-        CntFP.mcntFPstrL_NAME(6) = "F6"
-        CntFP.mcntFPstrB_NAME(6) = "即印字"
-        CntFP.mcntFPcolBColor(6) = System.Drawing.Color.LightGray
-        CntFP.mcntFPcolFColor(6) = System.Drawing.Color.Black
+        CntFP.mcntFPintF_FUNC(C_即印刷) = False
+        CntFP.mcntFPstrL_NAME(C_即印刷) = "F6"
+        CntFP.mcntFPstrB_NAME(C_即印刷) = "即印字"
+        CntFP.mcntFPcolBColor(C_即印刷) = System.Drawing.Color.LightGray
+        CntFP.mcntFPcolFColor(C_即印刷) = System.Drawing.Color.Black
 
         '-- F7表示 & Disable -----------------------
-        CntFP.mcntFPintF_FUNC(7) = False
-        CntFP.mcntFPstrL_NAME(7) = "F7"
-        CntFP.mcntFPstrB_NAME(7) = "ＰＤＦ"
-        CntFP.mcntFPcolBColor(7) = System.Drawing.Color.LightGray
-        CntFP.mcntFPcolFColor(7) = System.Drawing.Color.Black
+        CntFP.mcntFPintF_FUNC(C_ＰＤＦ) = False
+        CntFP.mcntFPstrL_NAME(C_ＰＤＦ) = "F7"
+        CntFP.mcntFPstrB_NAME(C_ＰＤＦ) = "ＰＤＦ"
+        CntFP.mcntFPcolBColor(C_ＰＤＦ) = System.Drawing.Color.LightGray
+        CntFP.mcntFPcolFColor(C_ＰＤＦ) = System.Drawing.Color.Black
 
 
         '-- F8表示 & Disable -----------------------
-        CntFP.mcntFPintF_FUNC(8) = False
-        CntFP.mcntFPstrL_NAME(8) = "F8"
-        CntFP.mcntFPstrB_NAME(8) = "ＣＳＶ"
-        CntFP.mcntFPcolBColor(8) = System.Drawing.Color.LightGray
-        CntFP.mcntFPcolFColor(8) = System.Drawing.Color.Black
+        CntFP.mcntFPintF_FUNC(C_ＣＳＶ) = False
+        CntFP.mcntFPstrL_NAME(C_ＣＳＶ) = "F8"
+        CntFP.mcntFPstrB_NAME(C_ＣＳＶ) = "ＣＳＶ"
+        CntFP.mcntFPcolBColor(C_ＣＳＶ) = System.Drawing.Color.LightGray
+        CntFP.mcntFPcolFColor(C_ＣＳＶ) = System.Drawing.Color.Black
 
         '-- F11表示 & Disable 取引 ---------------------------
-        CntFP.mcntFPintF_FUNC(C_検索) = False
-        CntFP.mcntFPstrL_NAME(C_検索) = "F11"
-        CntFP.mcntFPstrB_NAME(C_検索) = "取引"
-        CntFP.mcntFPcolBColor(C_検索) = System.Drawing.Color.LightGray
-        CntFP.mcntFPcolFColor(C_検索) = System.Drawing.Color.Black
+        CntFP.mcntFPintF_FUNC(C_取引) = False
+        CntFP.mcntFPstrL_NAME(C_取引) = "F11"
+        CntFP.mcntFPstrB_NAME(C_取引) = "取引"
+        CntFP.mcntFPcolBColor(C_取引) = System.Drawing.Color.LightGray
+        CntFP.mcntFPcolFColor(C_取引) = System.Drawing.Color.Black
 
         '-- F12表示 & Disable ----------------------
         CntFP.mcntFPintF_FUNC(C_選択) = False
@@ -330,7 +330,7 @@ Partial Public Class mFrmSK_DENP_DISP
             End If
 
 
-            CntFP.cntsubFP_Focus(1)
+            CntFP.cntsubFP_Focus(C_終了)
         Else
             Me.Close()
         End If
@@ -421,7 +421,7 @@ Partial Public Class mFrmSK_DENP_DISP
     Private Sub mfrm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         ' F1 to F24 are consecutive Keys values, so this gives the panel's key number. For
-        ' example, F11 becomes 11, which matches C_検索.
+        ' example, F11 becomes 11, which matches C_取引.
         If (e.KeyCode >= System.Windows.Forms.Keys.F1 And e.KeyCode <= System.Windows.Forms.Keys.F24) Then
             '--ファンクションキー処理
             CntFP.cntFkey_Down_Chk(e.KeyCode - System.Windows.Forms.Keys.F1 + 1)
@@ -437,14 +437,14 @@ Partial Public Class mFrmSK_DENP_DISP
     ''' </summary>
     Private Sub CntFP_cntFkey_Down(ByVal e As Integer) Handles CntFP.cntFkey_Down
         Select Case e
-            Case 1
+            Case C_終了
                 Me.Close()
-            Case 3
-            Case 5
-            Case 6
-            Case 7
-            Case 8
-            Case 11
+            Case C_中止
+            Case C_表示
+            Case C_即印刷
+            Case C_ＰＤＦ
+            Case C_ＣＳＶ
+            Case C_取引
                 '取引ボタン
                 Dim mfrmTender As New mFrmSK_TENDER_Disp
                 ' The dialog is modal, so focus goes back to the panel only after it closes.
@@ -455,8 +455,8 @@ Partial Public Class mFrmSK_DENP_DISP
                     .Dispose()
                 End With
                 mfrmTender = Nothing
-                CntFP.cntsubFP_Focus(1)
-            Case 12
+                CntFP.cntsubFP_Focus(C_終了)
+            Case C_選択
 
         End Select
     End Sub

@@ -248,7 +248,7 @@ Partial Public Class mFrmSK_DENP_DISP
         CntFP.cntsubFP_Disp(6)
 
         'Fキー
-        Fkey(C_検索) = True
+        Fkey(C_取引) = True
         subFkey_Function()
 
     End Sub

@@ -69,7 +69,7 @@ Partial Public Class mFrmSK_DENP_DISP
 #Region "定数宣言"      '************************************************************************
     Private Const C_終了 = 1
     Private Const C_中止 = 3
-    Private Const C_印刷 = 5
+    Private Const C_表示 = 5
     Private Const C_即印刷 = 6
     Private Const C_ＰＤＦ = 7
     Private Const C_ＣＳＶ = 8
