@@ -149,7 +149,7 @@ Partial Public Class mFrmSK_DENP_DISP
 
             '代表FPへの設定
             mrsDENP(intIndex, "U1").Value = CStr(drowView("HINBAN"))
-            mrsDENP(intIndex, "U2").Value = CStr(strD2)
+            mrsDENP(intIndex, "U2").Value = strD2
             ' Dates are stored as 8-digit numbers. 12345678 is shown as "1234/56/78".
             mrsDENP(intIndex, "U3").Value = Format(CInt(drowView("NDATE1")), "0000/00/00")
             mrsDENP(intIndex, "U4").Value = Format(CInt(drowView("UKIN")), "#,##0")
@@ -159,7 +159,7 @@ Partial Public Class mFrmSK_DENP_DISP
             If (CInt(drowView("SIDATE")) <> 0) Then
                 mrsDENP(intIndex, "U8").Value = Format(CInt(drowView("SIDATE")), "0000/00/00")
             End If
-            mrsDENP(intIndex, "D1").Value = CStr(strD1)
+            mrsDENP(intIndex, "D1").Value = strD1
             mrsDENP(intIndex, "D3").Value = Format(CInt(drowView("NDATE")), "0000/00/00")
             mrsDENP(intIndex, "D7").Editor = buttonEditor
             ' A zero received quantity leaves D8 empty.

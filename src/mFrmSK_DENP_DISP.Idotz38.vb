@@ -57,7 +57,7 @@ Partial Public Class mFrmSK_DENP_DISP
 		'-------------------------------
 		'   SQL 作成（WHERE）
 		'-------------------------------
-		mstrSQL_Where = " WHERE A.KAISYA = " & CStr(gintInKaisya)
+		mstrSQL_Where = " WHERE A.KAISYA = " & gintInKaisya
 		' Rows with a nonzero DELDATE are left out.
 		mstrSQL_Where = mstrSQL_Where & "  AND A.DELDATE = 0 "
 		mstrSQL_Where = mstrSQL_Where & "  AND A.KUBN    = 11 "
@@ -155,7 +155,7 @@ Partial Public Class mFrmSK_DENP_DISP
 		'-------------------------------
 		'   SQL 作成（WHERE）
 		'-------------------------------
-		mstrSQL_Where = " WHERE A.KAISYA = " & CStr(gintInKaisya)
+		mstrSQL_Where = " WHERE A.KAISYA = " & gintInKaisya
 		mstrSQL_Where = mstrSQL_Where & "  AND A.DELDATE = 0 "
 		mstrSQL_Where = mstrSQL_Where & "  AND A.KUBN    = 12 "
 		mstrSQL_Where = mstrSQL_Where & "  AND A.BGYO    = 0 "

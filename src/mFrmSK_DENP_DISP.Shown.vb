@@ -337,16 +337,11 @@ Partial Public Class mFrmSK_DENP_DISP
     End Sub
 
     Private Function FncGet_Exec() As Boolean
-        Dim blnRtn As Boolean = False
-        Dim decCNT As Decimal
-        decCNT = 0
         Me.Refresh()
 
         If FncSQL_DataTable_EXEC(mstrSQL) = True Then
             ' Clears the sheet rows so that the display routine below starts from an empty sheet.
             mrsDENP.MaxMRows = 0
-
-            decCNT = mdtbData.Rows.Count
 
             '該当データが無し
             If mdtbData.Rows.Count = 0 Then

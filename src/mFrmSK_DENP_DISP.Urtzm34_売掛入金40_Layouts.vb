@@ -181,8 +181,8 @@ Partial Public Class mFrmSK_DENP_DISP
     ''' </summary>
     Private Sub subUrtzm34_Display()
 
-        Dim intCNT As New Integer
-        Dim intROW As New Integer
+        Dim intCNT As Integer
+        Dim intROW As Integer
 
         intROW = mdtbData.Rows.Count - 1
 
@@ -326,11 +326,9 @@ Partial Public Class mFrmSK_DENP_DISP
     ''' </summary>
     Private Function FncSIIRE_Get(ByVal intSIIRE As Integer) As String
 
-        Dim Key(0) As Object
         Dim Row As DataRow
 
-        Key(0) = intSIIRE
-        Row = gdtbSIIRE.Rows.Find(Key(0))
+        Row = gdtbSIIRE.Rows.Find(intSIIRE)
 
         If Row Is Nothing Then
             FncSIIRE_Get = ""
@@ -384,8 +382,8 @@ Partial Public Class mFrmSK_DENP_DISP
     ''' </summary>
     Private Sub sub売掛入金40_Display()
 
-        Dim intCNT As New Integer
-        Dim intROW As New Integer
+        Dim intCNT As Integer
+        Dim intROW As Integer
 
         intROW = mdtbData.Rows.Count - 1
 
@@ -467,11 +465,9 @@ Partial Public Class mFrmSK_DENP_DISP
     ''' </summary>
     Private Function fncTENPO_Get(ByVal intTENPO As Integer) As String
 
-        Dim Key(0) As Object
         Dim Row As DataRow
 
-        Key(0) = intTENPO
-        Row = gdtbTENPO.Rows.Find(Key(0))
+        Row = gdtbTENPO.Rows.Find(intTENPO)
 
         If Row Is Nothing Then
             fncTENPO_Get = ""
@@ -485,11 +481,9 @@ Partial Public Class mFrmSK_DENP_DISP
     ''' </summary>
     Private Function FncTANTO_Get(ByVal lngTANTO As Long) As String
 
-        Dim Key(0) As Object
         Dim Row As DataRow
 
-        Key(0) = lngTANTO
-        Row = gdtbTANTO.Rows.Find(Key(0))
+        Row = gdtbTANTO.Rows.Find(lngTANTO)
 
         If Row Is Nothing Then
             FncTANTO_Get = ""

@@ -399,10 +399,8 @@ Partial Public Class mFrmSK_DENP_DISP
     Private Sub mrsDENP_CellNotify(ByVal sender As Object, ByVal e As GrapeCity.Win.ElTabelle.MCellNotifyEventArgs) Handles mrsDENP.CellNotify
         Dim intColumn, intMRow As Integer
 
-        ' The position is turned into a string and then an Integer before it is used as column and
-        ' row.
-        intColumn = CType(e.Position.Column.ToString, Integer)
-        intMRow = CType(e.Position.MRow.ToString, Integer)
+        intColumn = e.Position.Column
+        intMRow = e.Position.MRow
 
         ' Cell clicks open detail windows only for voucher kinds 33 and 36. Column 1 opens item
         ' info, and column 6 opens order detail for 33 or purchase detail for 36.
