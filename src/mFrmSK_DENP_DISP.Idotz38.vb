@@ -7,7 +7,7 @@ Imports GrapeCity.Win.BaseGrid
 Partial Public Class mFrmSK_DENP_DISP
 	Inherits System.Windows.Forms.Form
 
-	'共通variable
+	'共通変数
 
 #Region "Windows フォーム デザイナで必要です。"
 #End Region

@@ -5,7 +5,7 @@ Partial Public Class mFrmSK_DENP_DISP
 
 #Region " Controlイベント "
 
-    Private Sub mFrmDEBP_GET_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub mfrm_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         ' Only the staff code, staff level and last CSV write folder are written back; the other
         ' settings read on load are not saved here. Format pads the code to five digits, so 42 is

@@ -256,7 +256,7 @@ Partial Public Class mFrmSK_DENP_DISP
     Private Sub subUrtzm34_Display_Head(ByVal Row As DataRow)
 
         '区分
-        txtKUBN.Text = Fnc35KUBN_To_Name(CInt(Row.Item("KUBN")))
+        txtKUBN.Text = Fnc34KUBN_To_Name(CInt(Row.Item("KUBN")))
 
         'データ項目のセット
         '店舗
@@ -301,7 +301,7 @@ Partial Public Class mFrmSK_DENP_DISP
     ''' <summary>
     ''' Only codes 1 to 4 have a name; any other value gives a single space.
     ''' </summary>
-    Private Function Fnc35KUBN_To_Name(ByVal intKubn As Integer) As String
+    Private Function Fnc34KUBN_To_Name(ByVal intKubn As Integer) As String
 
         Dim strkubn As String = " "
 
@@ -316,7 +316,7 @@ Partial Public Class mFrmSK_DENP_DISP
                 strkubn = "返品取消"
         End Select
 
-        Fnc35KUBN_To_Name = strkubn
+        Fnc34KUBN_To_Name = strkubn
 
     End Function
 
